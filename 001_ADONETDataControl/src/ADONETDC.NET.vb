@@ -1069,7 +1069,9 @@ Public Class ADONETDC
             '--------------------------------------------------------------------------------
             'Επιστροφή τιμής FoundMatch
             '--------------------------------------------------------------------------------
-            Return FoundMatch
+            ' Only a matched row ends the scan with both True; after a scan with no match they
+            ' hold the last row's values, and FoundMatch alone would be True.
+            Return RowMatchs And FoundMatch
 
             '--------------------------------------------------------------------------------
             'Σφάλματα
