@@ -2,8 +2,8 @@ Imports System.IO
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' Each test works on a fresh copy of the students database in a working folder of its own, which the
-''' program's relative Data Source then names.
+''' Each test works on a fresh copy of the students database, made from the shipped SQL in a working
+''' folder of its own, which the program's relative Data Source then names.
 ''' </summary>
 Friend Module TestDb
     Friend Const Conn As String = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=ΜΑΘΗΤΕΣ.MDB"
@@ -12,9 +12,21 @@ Friend Module TestDb
     Friend Sub FreshCopy()
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ΜΑΘΗΤΕΣ.MDB"), Path.Combine(folder, "ΜΑΘΗΤΕΣ.MDB"))
         Environment.CurrentDirectory = folder
+        Scalar(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ΜΑΘΗΤΕΣ.sql")))
     End Sub
+
+    ''' <summary>Shows one of the program's forms over a fresh copy of the database, as frmMain opens it.</summary>
+    Friend Function Shown(Of T As {Form, New})() As T
+        FreshCopy()
+        Dim form As New T
+        form.Show()
+        Return form
+    End Function
+
+    Friend Function Find(Of T As Control)(ByVal form As Control, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
 
     ''' <summary>Reads the file itself, past the control.</summary>
     Friend Function Scalar(ByVal sql As String, Optional ByVal value As Object = Nothing) As Object

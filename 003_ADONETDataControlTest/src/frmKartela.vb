@@ -61,6 +61,7 @@ Public Class frmKartela
                 .BindData(txtEpwnymo, "ΕΠΩΝΥΜΟ")
                 .BindData(txtOnoma, "ΟΝΟΜΑ")
                 .BindData(txtEtosGen, "ΕΤΟΣ_ΓΕΝΝΗΣΗΣ")
+                AddHandler txtEtosGen.DataBindings(0).Parse, AddressOf txtEtosGen_ParseYear
                 Dim DateInsertBinding As System.Windows.Forms.Binding
                 ' The date and ΔΙΕΚΟΨΕ columns get explicit bindings so Format and Parse can
                 ' convert between column and control types.
@@ -154,10 +155,16 @@ Public Class frmKartela
         'TO DB
         Try
             ' A failed parse leaves the text in e.Value; invalid dates are rejected in
-            ' txtDateInsert_Validating.
+            ' txtDateInsert_Validating. Empty text stays DBNull, as that handler wrote it.
             e.Value = Date.Parse(DateInsert)
         Catch
+            If DateInsert.Length = 0 Then e.Value = System.DBNull.Value
         End Try
+    End Sub
+
+    Private Sub txtEtosGen_ParseYear(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        ' Empty text stays DBNull, as txtEtosGen_Validating wrote it, instead of failing to parse.
+        If e.Value = "" Then e.Value = System.DBNull.Value
     End Sub
     Private Sub chkDiek_FormatBool(ByVal sender As Object, ByVal e As ConvertEventArgs)
         ' Checked cannot hold DBNull, so a missing value shows as unchecked.
@@ -231,12 +238,12 @@ Public Class frmKartela
             MsgBox("Δεν επιτρέπεται η μεταβολή των εγγραφών", MsgBoxStyle.Information, "Μη επιτρεπτή μεταβολή")
             Exit Sub
         End If
+        ' The surname is read before saving so the saved row can be located again afterwards:
+        ' after an insert RsUpdate reloads the rows (RefreshAfterInsert) and moves the boxes.
+        strCelEp = txtEpwnymo.Text                      'Επεξεργασία στοιχείων
         DataMaqhtes.RsUpdate()
         If EdMode = ADONET_Data_Control.ADONETDC.EnumRsMode.RsAddNew Then       'Αν πρόκειται για εισαγωγή
             Cursor = Cursors.WaitCursor             'ένδειξη καθυστέρησης
-            ' The surname is read before rebinding so the saved row can be located again
-            ' afterwards.
-            strCelEp = txtEpwnymo.Text                      'Επεξεργασία στοιχείων
             Binding(DataMaqhtes)
             DataMaqhtes.RsFind("ΕΠΩΝΥΜΟ", strCelEp) 'Μετακίνηση
             ShowPosition(DataMaqhtes)       'Εμφάνιση εγγραφής
@@ -391,7 +398,7 @@ Public Class frmKartela
         ShowPosition(DataMaqhtes)
     End Sub
 
-    Private Sub DataMaqhtes_OnDataError()
+    Private Sub DataMaqhtes_OnDataError() Handles DataMaqhtes.OnDataError
         MsgBox(DataMaqhtes.ErrorMsg, MsgBoxStyle.Critical, "Σφάλμα δεδομένων")
     End Sub
 
