@@ -44,7 +44,7 @@ Public Class CardFormTests
             Find(Of LightButton.LightButton)(Find(Of ADONETDC)(form, "DataMaqhtes"), "BtnLast").PerformClick()
             Assert.Equal("REC : 6 / 6", Caption(form))
             Assert.Equal("Νίκος", Box(form, "txtOnoma").Text)
-            Assert.True(Find(Of CheckBox)(form, "chkDiekopse").Checked = False)
+            Assert.False(Find(Of CheckBox)(form, "chkDiekopse").Checked)
             Find(Of LightButton.LightButton)(Find(Of ADONETDC)(form, "DataMaqhtes"), "BtnPrevious").PerformClick()
             Assert.Equal("REC : 5 / 6", Caption(form))
             Assert.True(Find(Of CheckBox)(form, "chkDiekopse").Checked)
