@@ -126,12 +126,6 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
-            Get
-                Return Inner(ordinal)
-            End Get
-        End Property
-
         Public Sub Close()
             Inner.Close()
         End Sub
