@@ -102,6 +102,19 @@ Public Class CardFormTests
     End Sub
 
     <Fact>
+    Public Sub RefreshShowsAStudentAddedFromOutside()
+        Using form = Shown(Of frmKartela)()
+            Scalar("insert into ΜΑΘΗΤΕΣ (ΕΠΩΝΥΜΟ, ΟΝΟΜΑ) values (@v, 'Ιωάννα')", "Ωραιοπούλου")
+            Tool(form, "Ανανέωση")
+            Assert.Equal("REC : 1 / 7", Caption(form))
+            Assert.Equal("Αντωνίου", Box(form, "txtEpwnymo").Text)
+            Find(Of LightButton.LightButton)(Find(Of ADONETDC)(form, "DataMaqhtes"), "BtnLast").PerformClick()
+            Assert.Equal("REC : 7 / 7", Caption(form))
+            Assert.Equal("Ωραιοπούλου Ιωάννα", Box(form, "txtEpwnymo").Text & " " & Box(form, "txtOnoma").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FindDialogLandsOnTheMatchOrSaysNothingWasFound()
         Dim search = Function(surname As String) CType(Sub(dialog As Form)
                                                              Find(Of TextBox)(dialog, "txtEpwnymo").Text = surname
