@@ -46,6 +46,18 @@ Public Class LightButtonTests
         Dim bottomRight As Color = bmp.GetPixel(btn.Width - 6, btn.Height - 6)
         Assert.True(topLeft.R > 200 AndAlso topLeft.B < 60, topLeft.ToString())
         Assert.True(bottomRight.B > 200 AndAlso bottomRight.R < 60, bottomRight.ToString())
+
+        ' Painting the background starts no paint of its own, which would re-enter painting.
+        Using host As New Form
+            host.Controls.Add(btn)
+            host.Show()
+            Dim paints As Integer
+            AddHandler btn.Paint, Sub() paints += 1
+            Using g As Graphics = btn.CreateGraphics()
+                Raise(btn, "OnPaintBackground", New PaintEventArgs(g, btn.ClientRectangle))
+            End Using
+            Assert.Equal(0, paints)
+        End Using
     End Sub
 
     <Fact>

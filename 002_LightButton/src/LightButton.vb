@@ -364,8 +364,8 @@ Public Class LightButton : Inherits Button
         Me.BackColor = BackColorOver
         Me.BackColor2 = BackColorOver2
         Me.ForeColor = ForeColorOver
-        ' Keeps a copy of the current font so MouseLeave can put back the non-bold style.
-        _FontButton = New Font(Me.Font, Me.Font.Style)
+        ' Keeps the current font so MouseLeave can put back the non-bold style.
+        _FontButton = Me.Font
         Me.Font = New Font(Me.Font, FontStyle.Bold)
 
 
@@ -388,7 +388,10 @@ Public Class LightButton : Inherits Button
         Me.BackColor = _BackColorNormal
         Me.BackColor2 = _BackColorNormal2
         Me.ForeColor = _ForeColorNormal
+        ' The bold font that MouseEnter made is released once the kept one is back.
+        Dim FontBold As Font = Me.Font
         Me.Font = _FontButton
+        FontBold.Dispose()
         ' Cleared after restoring, and the next MouseEnter captures it again.
         _FontButton = Nothing
         If Enlarge Then SizeButton("Small")
@@ -480,10 +483,10 @@ Public Class LightButton : Inherits Button
 
             'Αν είναι first_time το OnPaint να αποθηκευτεί το Rectangle που ορίστηκε stn design Time
             If _first_time Then
-                'Αποθήκευση του αρχικού rectangle από την pevent
-                _rectOriginal = pevent.ClipRectangle
-                ' The first paint after a resize stores its clip rectangle as the drawing bounds.
-                ' Later paints reuse it even when their own clip is smaller.
+                'Αποθήκευση του αρχικού rectangle του button
+                _rectOriginal = Me.ClientRectangle
+                ' The first paint after a resize stores the client area as the drawing bounds,
+                ' whatever part of it that paint's clip covers. Later paints reuse it.
                 _first_time = False
             End If
 
@@ -515,9 +518,9 @@ Public Class LightButton : Inherits Button
             'Cleanup
             RectCurrent = Nothing
             LRect = Nothing
-            MainGradient = Nothing
-            UsePen = Nothing
-            TextBrush = Nothing
+            MainGradient.Dispose()
+            UsePen.Dispose()
+            TextBrush.Dispose()
 
         Else
 
@@ -547,12 +550,11 @@ Public Class LightButton : Inherits Button
     End Sub
 
     '
-    'Για να ανανεωθεί το UI
+    ' The paint in progress goes on to OnPaint, so the background starts no repaint of its own.
     '
     Protected Overloads Overrides Sub OnPaintBackground(ByVal pevent As System.Windows.Forms.PaintEventArgs)
 
         MyBase.OnPaintBackground(pevent)
-        Me.Refresh()
     End Sub
 
     '
