@@ -169,6 +169,12 @@ Public Class CardFormTests
             Assert.Equal(2, answers.Messages.Count)
             Tool(form, "Αποθήκευση")
             Assert.Equal(1L, Scalar("select count(*) from ΜΑΘΗΤΕΣ where ΕΤΟΣ_ΓΕΝΝΗΣΗΣ is null and ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ is null and ΕΠΩΝΥΜΟ = @v", "Αντωνίου"))
+
+            ' With no students there is no row to clear, and leaving the empty boxes is still allowed.
+            Scalar("delete from ΜΑΘΗΤΕΣ")
+            Tool(form, "Ανανέωση")
+            Assert.True(Type(form, "txtEtosGen", ""))
+            Assert.True(Type(form, "txtDateInsert", ""))
         End Using
     End Sub
 

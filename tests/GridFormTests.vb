@@ -47,6 +47,14 @@ Public Class GridFormTests
             Assert.Equal("Σοφή", Scalar("select ΟΝΟΜΑ from ΜΑΘΗΤΕΣ where ΕΠΩΝΥΜΟ = @v", "Δημητρίου"))
             Assert.Equal("Ζαχαρίου", Grid(form)(Grid(form).CurrentRowIndex, 0))
             Assert.Equal("6", Find(Of Label)(form, "LblCount").Text)
+
+            ' With no current row left, the deletions are saved too.
+            Dim view = Find(Of ADONETDC)(form, "DataMaqhtes").objDataView
+            While view.Count > 0
+                view(0).Delete()
+            End While
+            Press(form, "btnUpdateDatabase")
+            Assert.Equal(0L, Scalar("select count(*) from ΜΑΘΗΤΕΣ"))
         End Using
     End Sub
 

@@ -47,8 +47,8 @@ Public Class frmDatagrid
             With DataMaqhtes
                 ' The surname is read before saving because RsRefresh reloads the rows and the
                 ' position may no longer point at the same student. It is left empty when there is
-                ' no current row.
-                _CurrentEpwnymo = IIf(.RsPosition >= 0, .objDataView.Item(.RsPosition)("ΕΠΩΝΥΜΟ"), "")
+                ' no current row or no surname.
+                _CurrentEpwnymo = If(.RsPosition >= 0, .objDataView.Item(.RsPosition)("ΕΠΩΝΥΜΟ").ToString(), "")
                 .RsUpdate()
                 .RsRefresh()
                 ' The count is taken after RsRefresh so that it reflects the reloaded rows.
@@ -58,6 +58,7 @@ Public Class frmDatagrid
                 .RsFind("ΕΠΩΝΥΜΟ", _CurrentEpwnymo)
             End With
         Catch
+            MsgBox("Δεν μπορώ να αποθηκεύσω τις αλλαγές.", MsgBoxStyle.Critical, "Σφάλμα")
         Finally
             Cursor.Current = Cursors.Default
         End Try
@@ -132,7 +133,6 @@ Public Class frmDatagrid
                 .NullText = ""
             End With
             objGridStyle.GridColumnStyles.Add(grdTextCol)
-            grdTextCol.Dispose()
 
             ' Define its column style
             ' -----------------------
@@ -144,7 +144,6 @@ Public Class frmDatagrid
                 .NullText = ""
             End With
             objGridStyle.GridColumnStyles.Add(grdTextCol)
-            grdTextCol.Dispose()
 
             ' Define its column style
             ' -----------------------
@@ -157,9 +156,7 @@ Public Class frmDatagrid
             End With
             objGridStyle.GridColumnStyles.Add(grdTextCol)
 
-            grdTextCol.Dispose()
             grdMaqhtes.TableStyles.Add(objGridStyle)
-            objGridStyle.Dispose()
             Return True
         Catch
             Return False
@@ -189,6 +186,7 @@ Public Class frmDatagrid
             If Not CreateDataGrid() Then
                 MsgBox("Δεν μπορώ να δημιουργήσω το Datagrid", MsgBoxStyle.Critical, Name)
                 Me.Close()
+                Exit Sub
             End If
             ShowRowsCount()
             ' These handlers are attached only after the grid is built and the first count is

@@ -98,8 +98,8 @@ Public Class frmKartela
                 ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDateInsert.Validating
         If txtDateInsert.TextLength = 0 Then
             ' Empty text is written as DBNull straight into the current row, so the column is
-            ' cleared instead of being parsed.
-            DataMaqhtes.objDataView(DataMaqhtes.RsPosition)("ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ") = System.DBNull.Value
+            ' cleared instead of being parsed. With no current row there is nothing to clear.
+            If DataMaqhtes.RsPosition >= 0 Then DataMaqhtes.objDataView(DataMaqhtes.RsPosition)("ΗΜΕΡΟΜ_ΕΓΓΡΑΦΗΣ") = System.DBNull.Value
         Else                                                                   'δεν είναι null
             Dim objInsDate As Date
             Try
@@ -119,7 +119,7 @@ Public Class frmKartela
     Private Sub txtEtosGen_Validating(ByVal sender As System.Object, _
                 ByVal e As System.ComponentModel.CancelEventArgs) Handles txtEtosGen.Validating
         If txtEtosGen.TextLength = 0 Then
-            DataMaqhtes.objDataView(DataMaqhtes.RsPosition)("ΕΤΟΣ_ΓΕΝΝΗΣΗΣ") = System.DBNull.Value
+            If DataMaqhtes.RsPosition >= 0 Then DataMaqhtes.objDataView(DataMaqhtes.RsPosition)("ΕΤΟΣ_ΓΕΝΝΗΣΗΣ") = System.DBNull.Value
         Else                                                                   'δεν είναι null
             Dim Etos As Integer
             Try
@@ -245,7 +245,7 @@ Public Class frmKartela
         If EdMode = ADONET_Data_Control.ADONETDC.EnumRsMode.RsAddNew Then       'Αν πρόκειται για εισαγωγή
             Cursor = Cursors.WaitCursor             'ένδειξη καθυστέρησης
             Binding(DataMaqhtes)
-            DataMaqhtes.RsFind("ΕΠΩΝΥΜΟ", strCelEp) 'Μετακίνηση
+            DataMaqhtes.RsFind("ΕΠΩΝΥΜΟ", strCelEp, "ID", DataMaqhtes.RsGetMaxValue("ID")) 'Μετακίνηση
             ShowPosition(DataMaqhtes)       'Εμφάνιση εγγραφής
             Cursor = Cursors.Default                'επαναφορά κέρσορα
         End If
