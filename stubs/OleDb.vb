@@ -100,8 +100,8 @@ Namespace Global.System.Data.OleDb
             Return Inner.ExecuteScalar()
         End Function
 
-        Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(Inner.ExecuteReader())
+        Public Function ExecuteReader(Optional ByVal behavior As CommandBehavior = CommandBehavior.Default) As OleDbDataReader
+            Return New OleDbDataReader(Inner.ExecuteReader(behavior))
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose

@@ -160,8 +160,25 @@ Public Class DataControlTests
                 Assert.Equal("Αντωνίου", reader("ΕΠΩΝΥΜΟ"))
                 reader.Close()
             Next
+
+            ' A reader on its own connection closes that connection with it, and so does a failed query.
+            Dim file As String = IO.Path.GetFullPath("ΜΑΘΗΤΕΣ.MDB")
+            Dim held As Integer = TimesOpen(file)
+            dc.ExecuteReader("select ΕΠΩΝΥΜΟ from ΜΑΘΗΤΕΣ", Conn).Close()
+            Assert.Null(dc.ExecuteReader("select ΚΑΝΕΝΑ from ΜΑΘΗΤΕΣ", Conn))
+            Assert.Equal(held, TimesOpen(file))
         End Using
     End Sub
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function readlink(ByVal path As String, ByVal buffer As Byte(), ByVal size As Integer) As Integer
+    End Function
+
+    ''' <summary>How many times this process holds the file open, read from /proc/self/fd.</summary>
+    Private Shared Function TimesOpen(ByVal file As String) As Integer
+        Dim buffer(4095) As Byte
+        Return IO.Directory.GetFiles("/proc/self/fd").Count(Function(fd) Text.Encoding.UTF8.GetString(buffer, 0, Math.Max(0, readlink(fd, buffer, buffer.Length))) = file)
+    End Function
 
     <Fact>
     Public Sub OpenOnAMissingFileFailsAndRaisesOnDataError()

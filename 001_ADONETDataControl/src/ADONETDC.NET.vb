@@ -2182,7 +2182,8 @@ Public Class ADONETDC
         '--------------------------------------------------------------------------------
         Dim OleDbCommand1 As OleDbCommand
         Dim objConnection1 As New OleDbConnection
-        ' The caller owns the returned reader and must close it when done.
+        ' The caller owns the returned reader and must close it when done; closing it also closes
+        ' the connection opened here.
         Try
             '--------------------------------------------------------------------------------
             ' Άνοιγμα του αντικειμένου connection
@@ -2196,10 +2197,11 @@ Public Class ADONETDC
             '--------------------------------------------------------------------------------
             'Επίστρεψε το DataReader
             '--------------------------------------------------------------------------------
-            Return OleDbCommand1.ExecuteReader()
+            Return OleDbCommand1.ExecuteReader(CommandBehavior.CloseConnection)
 
             '--------------------------------------------------------------------------------
         Catch ex As Exception
+            objConnection1.Dispose()
             _ErrorMsg = "Δεν μπορώ να δημιουργήσω το DataReader" & vbCrLf & vbCrLf & ex.Message
             RaiseEvent OnDataError()
             Return Nothing
