@@ -26,7 +26,6 @@ Public Class ADONETDC
         ''' </summary>
         Normal = 0      'Κανονική
         AddNew = 1      'Προσθήκη (Insert)
-        RsAddNew = 1
         Edit = 2        'Τροποποίηση (Update)
     End Enum
 
@@ -42,7 +41,6 @@ Public Class ADONETDC
         ''' </summary>
         Equal = 1
         StartsWith = 2
-        Search_For_ColValue_Starts_With_SearchString = 2
         EndsWith = 3
         Contains = 4
     End Enum
@@ -69,7 +67,6 @@ Public Class ADONETDC
     '===================================================================================
     Public Enum PrimaryKeyIncrementalTypeEnum
         AutoIncremental = 1     'Αυτόματη
-        Number_PrimaryKey_Is_Autoincremental = 1
         ManualIncremental = 2   'Χειροκίνητη
     End Enum
 #End Region

@@ -264,11 +264,11 @@ Partial Class frmKartela
         Me.DataMaqhtes.BackColorOver = System.Drawing.Color.Gold
         Me.DataMaqhtes.Caption = Nothing
         Me.DataMaqhtes.ErrorMsg = Nothing
-        Me.DataMaqhtes.FindTypeForString = ADONET_Data_Control.ADONETDC.FindTypeForStringEnum.Search_For_ColValue_Starts_With_SearchString
+        Me.DataMaqhtes.FindTypeForString = ADONET_Data_Control.ADONETDC.FindTypeForStringEnum.StartsWith
         Me.DataMaqhtes.Location = New System.Drawing.Point(16, 24)
         Me.DataMaqhtes.MatchCaseForString = True
         Me.DataMaqhtes.Name = "DataMaqhtes"
-        Me.DataMaqhtes.PrimaryKeyIncrementalType = ADONET_Data_Control.ADONETDC.PrimaryKeyIncrementalTypeEnum.Number_PrimaryKey_Is_Autoincremental
+        Me.DataMaqhtes.PrimaryKeyIncrementalType = ADONET_Data_Control.ADONETDC.PrimaryKeyIncrementalTypeEnum.AutoIncremental
         Me.DataMaqhtes.RefreshAfterInsert = True
         Me.DataMaqhtes.Size = New System.Drawing.Size(208, 24)
         Me.DataMaqhtes.TabIndex = 0
@@ -317,11 +317,11 @@ Partial Class frmKartela
         Me.DataTaxeis.BackColorOver = System.Drawing.Color.Gold
         Me.DataTaxeis.Caption = Nothing
         Me.DataTaxeis.ErrorMsg = Nothing
-        Me.DataTaxeis.FindTypeForString = ADONET_Data_Control.ADONETDC.FindTypeForStringEnum.Search_For_ColValue_Starts_With_SearchString
+        Me.DataTaxeis.FindTypeForString = ADONET_Data_Control.ADONETDC.FindTypeForStringEnum.StartsWith
         Me.DataTaxeis.Location = New System.Drawing.Point(336, 288)
         Me.DataTaxeis.MatchCaseForString = True
         Me.DataTaxeis.Name = "DataTaxeis"
-        Me.DataTaxeis.PrimaryKeyIncrementalType = ADONET_Data_Control.ADONETDC.PrimaryKeyIncrementalTypeEnum.Number_PrimaryKey_Is_Autoincremental
+        Me.DataTaxeis.PrimaryKeyIncrementalType = ADONET_Data_Control.ADONETDC.PrimaryKeyIncrementalTypeEnum.AutoIncremental
         Me.DataTaxeis.RefreshAfterInsert = True
         Me.DataTaxeis.Size = New System.Drawing.Size(144, 24)
         Me.DataTaxeis.TabIndex = 41

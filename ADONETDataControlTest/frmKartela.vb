@@ -234,7 +234,7 @@ Public Class frmKartela
         Dim strCelEp As String
 
         ' A new row is saved even when AllowEdit is off; only edits of existing rows are blocked.
-        If EdMode <> ADONETDC.EnumRsMode.RsAddNew And DataMaqhtes.AllowEdit = False Then
+        If EdMode <> ADONETDC.EnumRsMode.AddNew And DataMaqhtes.AllowEdit = False Then
             MsgBox("Δεν επιτρέπεται η μεταβολή των εγγραφών", MsgBoxStyle.Information, "Μη επιτρεπτή μεταβολή")
             Exit Sub
         End If
@@ -242,7 +242,7 @@ Public Class frmKartela
         ' after an insert RsUpdate reloads the rows (RefreshAfterInsert) and moves the boxes.
         strCelEp = txtEpwnymo.Text                      'Επεξεργασία στοιχείων
         DataMaqhtes.RsUpdate()
-        If EdMode = ADONET_Data_Control.ADONETDC.EnumRsMode.RsAddNew Then       'Αν πρόκειται για εισαγωγή
+        If EdMode = ADONET_Data_Control.ADONETDC.EnumRsMode.AddNew Then       'Αν πρόκειται για εισαγωγή
             Cursor = Cursors.WaitCursor             'ένδειξη καθυστέρησης
             Binding(DataMaqhtes)
             DataMaqhtes.RsFind("ΕΠΩΝΥΜΟ", strCelEp, "ID", DataMaqhtes.RsGetMaxValue("ID")) 'Μετακίνηση
@@ -258,7 +258,7 @@ Public Class frmKartela
         Dim answer As Integer
         ' While a new row is pending, Delete means cancel the insert and return to the record
         ' saved in CurrentPos.
-        If EdMode = ADONETDC.EnumRsMode.RsAddNew Then
+        If EdMode = ADONETDC.EnumRsMode.AddNew Then
             strKin = "Θέλετε να ακυρώσετε την εισαγωγή;"
             answer = MsgBox(strKin, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Ακύρωση εισαγωγής")
             If answer = MsgBoxResult.Yes Then
@@ -307,7 +307,7 @@ Public Class frmKartela
                     ' Starts-with and case-insensitive, overriding the designer's
                     ' MatchCaseForString = True; these settings stay on the control after the
                     ' search.
-                    DataMaqhtes.FindTypeForString = ADONETDC.FindTypeForStringEnum.Search_For_ColValue_Starts_With_SearchString
+                    DataMaqhtes.FindTypeForString = ADONETDC.FindTypeForStringEnum.StartsWith
                     DataMaqhtes.MatchCaseForString = False
                     If DataMaqhtes.RsFind(strFind) Then
                         'Εμφάνιση της εγγραφής στην οποία μετακινήθηκε
