@@ -842,7 +842,7 @@ Public Class ADONETDC
         ' objDataView. Controls bound through BindData share that manager, so moving it moves
         ' every bound control. The control must sit on a form: with no ParentForm this throws, and
         ' RsMode, which has no handler, passes that exception to its caller.
-        Return CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).Position
+        Return Me.ParentForm.BindingContext.Item(Me.objDataView).Position
     End Function
 
     '=====================================================================================
@@ -882,7 +882,6 @@ Public Class ADONETDC
         'Δήλωση Μεταβλητών 
         '--------------------------------------------------------------------------------
         Dim varFieldValueTemp As Object
-        Dim varFindValueTemp As Object
         Dim strSearchFields() As Object
         Dim varSearchValues() As Object
         Dim FoundMatch As Boolean
@@ -959,7 +958,7 @@ Public Class ADONETDC
             '--------------------------------------------------------------------------------
             'Θέση του FindDataView πριν την πρώτη εγγραφή
             '--------------------------------------------------------------------------------
-            CType(Me.ParentForm.BindingContext(objFindDataView), System.Windows.Forms.BindingManagerBase).Position = -1
+            Me.ParentForm.BindingContext(objFindDataView).Position = -1
 
             '--------------------------------------------------------------------------------
             'Σάρωση από την πρώτη (0) έως την τελευταία εγγραφή του FindDataView
@@ -969,7 +968,7 @@ Public Class ADONETDC
                 '--------------------------------------------------------------------------------
                 'Τρέχουσα θέση του FindDataView
                 '--------------------------------------------------------------------------------
-                C = CType(ParentForm.BindingContext(objFindDataView), System.Windows.Forms.BindingManagerBase).Position
+                C = ParentForm.BindingContext(objFindDataView).Position
 
                 '--------------------------------------------------------------------------------
                 'Αρχικές τιμές για την εγγραφή
@@ -1048,7 +1047,7 @@ Public Class ADONETDC
                     '--------------------------------------------------------------------------------
                     'Η τρέχουσα εγγραφή γίνεται η εγγραφή που βρέθηκε
                     '--------------------------------------------------------------------------------
-                    CType(ParentForm.BindingContext(objDataView), System.Windows.Forms.BindingManagerBase).Position = ParentForm.BindingContext(objFindDataView).Position
+                    ParentForm.BindingContext(objDataView).Position = ParentForm.BindingContext(objFindDataView).Position
                     FoundMatch = True
 
                     '--------------------------------------------------------------------------------
@@ -1060,7 +1059,7 @@ Public Class ADONETDC
                 '--------------------------------------------------------------------------------
                 'Επόμενη εγγραφή του FindDataView
                 '--------------------------------------------------------------------------------
-                CType(ParentForm.BindingContext(objFindDataView), System.Windows.Forms.BindingManagerBase).Position += 1
+                ParentForm.BindingContext(objFindDataView).Position += 1
             Next
 
             '--------------------------------------------------------------------------------
@@ -1115,7 +1114,7 @@ Public Class ADONETDC
                 '--------------------------------------------------------------------------------
                 'Τα πεδία χωρίζονται με κόμμα
                 '--------------------------------------------------------------------------------
-                strSort = CStr(IIf(strSort = "", strTempKey, strSort & "," & strTempKey))
+                strSort = If(strSort = "", strTempKey, strSort & "," & strTempKey)
             Next
 
             '--------------------------------------------------------------------------------
@@ -1197,7 +1196,7 @@ Public Class ADONETDC
                 If Not (RsEmpty()) Then
                     ' NewPosition is an index into the filtered and sorted view, not a key or a
                     ' table row number.
-                    CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).Position = NewPosition
+                    Me.ParentForm.BindingContext.Item(Me.objDataView).Position = NewPosition
                 End If
                 '--------------------------------------------------------------------------------
                 'Event OnMoveComplete
@@ -1235,7 +1234,7 @@ Public Class ADONETDC
             If AutoUpdateAfterMove Then RsUpdate()
             ' With an empty view nothing moves, yet OnMoveComplete is still raised.
             If Not (RsEmpty()) Then
-                CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).Position += 1
+                Me.ParentForm.BindingContext.Item(Me.objDataView).Position += 1
             End If
 
             '--------------------------------------------------------------------------------
@@ -1269,7 +1268,7 @@ Public Class ADONETDC
             ' OnMoveComplete.
             If AutoUpdateAfterMove Then RsUpdate()
             If Not (RsEmpty()) Then
-                CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).Position -= 1
+                Me.ParentForm.BindingContext.Item(Me.objDataView).Position -= 1
             End If
             '--------------------------------------------------------------------------------
             'Event OnMoveComplete
@@ -1301,7 +1300,7 @@ Public Class ADONETDC
             ' Same order as RsMoveNext. Open also runs this on a freshly filled table.
             If AutoUpdateAfterMove Then RsUpdate()
             If Not (RsEmpty()) Then
-                CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).Position = 0
+                Me.ParentForm.BindingContext.Item(Me.objDataView).Position = 0
             End If
             '--------------------------------------------------------------------------------
             'Event OnMoveComplete
@@ -1333,7 +1332,7 @@ Public Class ADONETDC
             If AutoUpdateAfterMove Then RsUpdate()
             If Not (RsEmpty()) Then
                 ' The last index is RsCount() - 1; with 5 visible rows that is 4.
-                CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).Position = RsCount() - 1
+                Me.ParentForm.BindingContext.Item(Me.objDataView).Position = RsCount() - 1
             End If
             '--------------------------------------------------------------------------------
             'Event OnMoveComplete
@@ -1979,7 +1978,7 @@ Public Class ADONETDC
             '--------------------------------------------------------------------------------
             'Προσθήκη νέας κενής εγγραφής στο DataView
             '--------------------------------------------------------------------------------
-            CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).AddNew()
+            Me.ParentForm.BindingContext.Item(Me.objDataView).AddNew()
 
             '--------------------------------------------------------------------------------
             'Όταν προστέθηκε νέα εγγραφή θέσε ως True
@@ -2008,7 +2007,7 @@ Public Class ADONETDC
             '--------------------------------------------------------------------------------
             'Ολοκλήρωση της επεξεργασίας
             '--------------------------------------------------------------------------------
-            CType(Me.ParentForm.BindingContext.Item(objDataView), System.Windows.Forms.BindingManagerBase).EndCurrentEdit()
+            Me.ParentForm.BindingContext.Item(objDataView).EndCurrentEdit()
 
             '--------------------------------------------------------------------------------
             'Εφαρμογή Update αν υπάρχουν αλλαγές
@@ -2053,7 +2052,7 @@ Public Class ADONETDC
             '--------------------------------------------------------------------------------
             ' Ακύρωση της επεξεργασίας
             '--------------------------------------------------------------------------------
-            CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).CancelCurrentEdit()
+            Me.ParentForm.BindingContext.Item(Me.objDataView).CancelCurrentEdit()
             ' After a cancel no insert is pending, so the next RsUpdate does not refresh.
             Me._IsAddedNewRecord = False
         Catch ex As Exception
@@ -2077,7 +2076,7 @@ Public Class ADONETDC
             '--------------------------------------------------------------------------------
             ' Διαγραφή της εγγραφής στην τρέχουσα θέση
             '--------------------------------------------------------------------------------
-            CType(Me.ParentForm.BindingContext.Item(Me.objDataView), System.Windows.Forms.BindingManagerBase).RemoveAt(Me.RsPosition)
+            Me.ParentForm.BindingContext.Item(Me.objDataView).RemoveAt(Me.RsPosition)
             '--------------------------------------------------------------------------------
             'Εφαρμογή Update
             '--------------------------------------------------------------------------------
@@ -2274,7 +2273,6 @@ Public Class ADONETDC
         '--------------------------------------------------------------------------------
         Dim objOleDbCommand As OleDbCommand
         Dim objConnection1 As New OleDbConnection
-        Dim Result1 As Object
         Try
             '--------------------------------------------------------------------------------
             ' Δημιουργία Σύνδεσης  - Connection and Command.
@@ -2284,8 +2282,7 @@ Public Class ADONETDC
             objOleDbCommand = New OleDbCommand(strAggregateSQL, objConnection1)
             ' Returns the first column of the first row. A query with no rows gives Nothing, a
             ' NULL value gives DBNull.Value, and an error also gives Nothing.
-            Result1 = objOleDbCommand.ExecuteScalar()
-            Return Result1
+            Return objOleDbCommand.ExecuteScalar()
 
         Catch ex As Exception
             _ErrorMsg = "Δεν μπορώ να εκτελέσω το ερώτημα" & vbCrLf & vbCrLf & ex.Message
@@ -2311,7 +2308,6 @@ Public Class ADONETDC
         ' Δήλωση μεταβλητών
         '--------------------------------------------------------------------------------
         Dim OleDbCommand1 As OleDbCommand
-        Dim Result1 As Object
         Try
             '--------------------------------------------------------------------------------
             ' Υπάρχει αντικείμενο Connection?
@@ -2331,8 +2327,7 @@ Public Class ADONETDC
                 'Δημιουργία του command
                 '--------------------------------------------------------------------------------
                 OleDbCommand1 = New OleDbCommand(strAggregateSQL, objConnection)
-                Result1 = OleDbCommand1.ExecuteScalar()
-                Return Result1
+                Return OleDbCommand1.ExecuteScalar()
             Else
                 Return Nothing
             End If
@@ -2398,8 +2393,8 @@ Public Class ADONETDC
             Else
                 ' Case-insensitive mode upper-cases both sides. Example: field "Athens", value
                 ' "ath", StartsWith: "ATHENS" starts with "ATH", so the row matches.
-                strTempFieldValue = CStr(strFieldValue).ToUpper()
-                strTempValue = CStr(strValue).ToUpper()
+                strTempFieldValue = strFieldValue.ToUpper()
+                strTempValue = strValue.ToUpper()
             End If
             '--------------------------------------------------------------------------------
             'Σύγκριση σύμφωνα με τον τύπο εύρεσης
@@ -2409,7 +2404,7 @@ Public Class ADONETDC
                 'Ιση - Equal ?
                 '--------------------------------------------------------------------------------
                 Case FindTypeForStringEnum.Equal
-                    Return CBool(strTempFieldValue = strTempValue)
+                    Return strTempFieldValue = strTempValue
                     '--------------------------------------------------------------------------------
                     'Αρχή με - Start With ?
                     '--------------------------------------------------------------------------------
@@ -2426,7 +2421,7 @@ Public Class ADONETDC
                 Case FindTypeForStringEnum.Contains
                     ' InStr returns the 1-based position, or 0 when the text is absent. Example:
                     ' InStr(1, "ATHENS", "HEN") is 3, so Contains is True.
-                    Return CBool(IIf(InStr(1, strTempFieldValue, strTempValue) = 0, False, True))
+                    Return InStr(1, strTempFieldValue, strTempValue) <> 0
             End Select
             '--------------------------------------------------------------------------------
             'Σε περίπτωση σφάλματος επιστρέφει False

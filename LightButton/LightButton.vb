@@ -324,7 +324,7 @@ Public Class LightButton : Inherits Button
                 _SpcButton.Size = Me.Size
 
                 ' Υπολογισμός spcacing
-                spc = CInt(CDbl(Me.Width) * CDbl(Me.EnlargePercent) / 100)
+                spc = CInt(Me.Width * CDbl(Me.EnlargePercent) / 100)
 
                 ' spc is EnlargePercent of the current width, rounded by CInt. With width 96 and 4
                 ' percent, 3.84 rounds to 4, so the button moves 4 left and up and grows by 8 in

@@ -13,10 +13,10 @@ Public Class frmAbout : Inherits System.Windows.Forms.Form
         ' Gold-to-Orange sweep.
         brs = New Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.Gold, Color.Orange, Drawing2D.LinearGradientMode.BackwardDiagonal)
 
-        e.Graphics.FillRectangle(CType(brs, Brush), e.ClipRectangle)
+        e.Graphics.FillRectangle(brs, e.ClipRectangle)
 
         ' The brush is disposed on every paint.
-        CType(brs, Brush).Dispose()
+        brs.Dispose()
 
     End Sub
 End Class
