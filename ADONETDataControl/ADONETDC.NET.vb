@@ -12,7 +12,7 @@ Imports System.ComponentModel
 ''' for objDataView. Most methods catch their own exceptions and report them through ErrorMsg and
 ''' OnDataError.
 ''' </summary>
-<System.AttributeUsage(System.AttributeTargets.All And Not System.AttributeTargets.GenericParameter)> _
+<System.AttributeUsage(System.AttributeTargets.All)> _
 Public Class ADONETDC
 
 #Region "Ενωμερώσεις (Enumerations)"
