@@ -17,7 +17,7 @@ Public Class frmKartela
     Dim CurrentPos As Integer
     Dim EdMode As ADONET_Data_Control.ADONETDC.EnumRsMode
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKartela_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             DataMaqhtes.Open(strConn, "Select * from ΜΑΘΗΤΕΣ order by ΕΠΩΝΥΜΟ,ΟΝΟΜΑ", CommandType.Text)
