@@ -60,7 +60,7 @@ Public Class LightButton : Inherits Button
 
     'Δεύτερο χρώμα στο ΒackColor αν χρησιμοποιηθεί GradientUse
     <Category("Appearance"), Description("Το 2o χρώμα φόντου του button για Gradient"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property BackColor2() As Color
         Get
             Return _BackColor2
@@ -85,7 +85,7 @@ Public Class LightButton : Inherits Button
 
     'Color που θα πάρει το background όταν είναι mouse over
     <Category("Appearance"), Description("Το χρώμα φόντου του button σε mouse over κατάσταση"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property BackColorOver() As Color
         Get
             Return _BackColorOver
@@ -99,7 +99,7 @@ Public Class LightButton : Inherits Button
 
     'Δεύτερο Color που θα πάρει το background όταν είναι mouse over & GradientUse
     <Category("Appearance"), Description("Το 2o χρώμα φόντου του button σε mouse over κατάσταση"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property BackColorOver2() As Color
         Get
             Return _BackColorOver2
@@ -111,7 +111,7 @@ Public Class LightButton : Inherits Button
 
     'Color που θα πάρει το Text όταν είναι mouse over
     <Category("Appearance"), Description("Το χρώμα του κειμένου του button σε mouse over κατάσταση"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property ForeColorOver() As Color
         Get
             Return _ForeColorOver
@@ -129,7 +129,7 @@ Public Class LightButton : Inherits Button
 
     'Color που θα πάρει το background όταν θα πατηθεί
     <Category("Appearance"), Description("Το χρώμα φόντου του button σε mouse down κατάσταση"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property BackColorDown() As Color
         Get
             Return _BackColorDown
@@ -141,7 +141,7 @@ Public Class LightButton : Inherits Button
 
     'Δεύτερο Color που θα πάρει το background όταν θα πατηθεί
     <Category("Appearance"), Description("Το 2o χρώμα φόντου του button σε mouse down κατάσταση"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property BackColorDown2() As Color
         Get
             Return _BackColorDown2
@@ -153,7 +153,7 @@ Public Class LightButton : Inherits Button
 
     'Color που θα πάρει το Text όταν θα πατηθεί
     <Category("Appearance"), Description("Το χρώμα του κειμένου του button σε mouse down κατάσταση"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property ForeColorDown() As Color
         Get
             Return _ForeColorDown
@@ -165,7 +165,7 @@ Public Class LightButton : Inherits Button
 
     'Η κατεύθυνση του Gradient
     <Category("Appearance"), Description("H κατεύθυνση του Gradient"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property GradientDirection() As Drawing2D.LinearGradientMode
         Get
             Return _GradientDirection
@@ -182,7 +182,7 @@ Public Class LightButton : Inherits Button
 
     'Να χρησιμοποιηθεί Gradient;
     <Category("Appearance"), Description("Να χρησιμοποιηθεί χρώμα Gradient;"), _
-        BrowsableAttribute(True), EditorBrowsable(False)> _
+        BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property GradientUse() As Boolean
         Get
             Return _GradientUse
@@ -204,7 +204,7 @@ Public Class LightButton : Inherits Button
     '#####################################################
 
     <Category("Appearance"), Description("Περί"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Overloads ReadOnly Property About() As String
         Get
             Return _strAbout
@@ -219,7 +219,7 @@ Public Class LightButton : Inherits Button
     '
     'Μέγεθος ποσοστό μεγέθυνσης
     <Category("Appearance"), Description("Ποσοστό μεγέθυνσης"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property EnlargePercent() As String
         Get
             Return _EnlargePerc
@@ -243,7 +243,7 @@ Public Class LightButton : Inherits Button
 
     'Μεταβλητή Enlarge
     <Category("Appearance"), Description("Μεγέθυνση ή όχι σε mouse over κατάσταση"), _
-    BrowsableAttribute(True), EditorBrowsable(False)> _
+    BrowsableAttribute(True), EditorBrowsable(EditorBrowsableState.Always)> _
     Public Property Enlarge() As Boolean
         Get
             Return _Enlarge
