@@ -450,7 +450,7 @@ Public Class LightButton : Inherits Button
 
             ' Για σχηματισμό
             Dim MainGradient As LinearGradientBrush
-            Dim TextBrush As Object
+            Dim TextBrush As Brush
 
             Dim BC1 As Color ' Μεταβλητή BackColor
             Dim BC2 As Color ' Μεταβλητή BackColor2
