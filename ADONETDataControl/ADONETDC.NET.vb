@@ -1065,8 +1065,7 @@ Public Class ADONETDC
             '--------------------------------------------------------------------------------
             'Επιστροφή τιμής FoundMatch
             '--------------------------------------------------------------------------------
-            ' Only a matched row ends the scan with both True; after a scan with no match they
-            ' hold the last row's values, and FoundMatch alone would be True.
+            ' Both are True only when the scan stopped on a matching row.
             Return RowMatchs And FoundMatch
 
             '--------------------------------------------------------------------------------

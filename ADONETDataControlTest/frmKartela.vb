@@ -163,7 +163,7 @@ Public Class frmKartela
     End Sub
 
     Private Sub txtEtosGen_ParseYear(ByVal sender As Object, ByVal e As ConvertEventArgs)
-        ' Empty text stays DBNull, as txtEtosGen_Validating wrote it, instead of failing to parse.
+        ' Empty text stays DBNull, as txtEtosGen_Validating wrote it.
         If e.Value = "" Then e.Value = System.DBNull.Value
     End Sub
     Private Sub chkDiek_FormatBool(ByVal sender As Object, ByVal e As ConvertEventArgs)

@@ -485,8 +485,8 @@ Public Class LightButton : Inherits Button
             If _first_time Then
                 'Αποθήκευση του αρχικού rectangle του button
                 _rectOriginal = Me.ClientRectangle
-                ' The first paint after a resize stores the client area as the drawing bounds,
-                ' whatever part of it that paint's clip covers. Later paints reuse it.
+                ' The first paint after a resize stores the client area as the drawing bounds.
+                ' Later paints reuse it.
                 _first_time = False
             End If
 
@@ -550,7 +550,7 @@ Public Class LightButton : Inherits Button
     End Sub
 
     '
-    ' The paint in progress goes on to OnPaint, so the background starts no repaint of its own.
+    ' The background is painted as the base Button paints it; OnPaint draws the rest.
     '
     Protected Overloads Overrides Sub OnPaintBackground(ByVal pevent As System.Windows.Forms.PaintEventArgs)
 
